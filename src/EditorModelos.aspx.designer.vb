@@ -62,10 +62,11 @@ Public Class controlos_editormodelos_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control3() As HtmlTitle
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        ' Mono's System.Web has no HttpRuntime.WebObjectActivator, so none is read here.
+        Dim activator As IServiceProvider = Nothing
         Dim control As HtmlTitle
         If activator IsNot Nothing Then
-            control = CType(HttpRuntime.WebObjectActivator.GetService(GetType(HtmlTitle)), HtmlTitle)
+            control = CType(activator.GetService(GetType(HtmlTitle)), HtmlTitle)
         Else
             control = New HtmlTitle()
         End If
@@ -84,10 +85,10 @@ Public Class controlos_editormodelos_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlLabel2() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Nothing
         Dim control As Label
         If activator IsNot Nothing Then
-            control = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            control = CType(activator.GetService(GetType(Label)), Label)
         Else
             control = New Label()
         End If
@@ -103,10 +104,10 @@ Public Class controlos_editormodelos_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControltxt_nomeTemplate() As TextBox
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Nothing
         Dim control As TextBox
         If activator IsNot Nothing Then
-            control = CType(HttpRuntime.WebObjectActivator.GetService(GetType(TextBox)), TextBox)
+            control = CType(activator.GetService(GetType(TextBox)), TextBox)
         Else
             control = New TextBox()
         End If
@@ -118,10 +119,10 @@ Public Class controlos_editormodelos_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlbtDuplicar() As Button
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Nothing
         Dim control As Button
         If activator IsNot Nothing Then
-            control = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Button)), Button)
+            control = CType(activator.GetService(GetType(Button)), Button)
         Else
             control = New Button()
         End If
@@ -139,10 +140,10 @@ Public Class controlos_editormodelos_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlLabel1() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Nothing
         Dim control As Label
         If activator IsNot Nothing Then
-            control = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            control = CType(activator.GetService(GetType(Label)), Label)
         Else
             control = New Label()
         End If
@@ -157,10 +158,10 @@ Public Class controlos_editormodelos_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControltxt_assuntoTemplate() As TextBox
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Nothing
         Dim control As TextBox
         If activator IsNot Nothing Then
-            control = CType(HttpRuntime.WebObjectActivator.GetService(GetType(TextBox)), TextBox)
+            control = CType(activator.GetService(GetType(TextBox)), TextBox)
         Else
             control = New TextBox()
         End If
@@ -172,10 +173,10 @@ Public Class controlos_editormodelos_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlbtGuardar() As Button
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Nothing
         Dim control As Button
         If activator IsNot Nothing Then
-            control = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Button)), Button)
+            control = CType(activator.GetService(GetType(Button)), Button)
         Else
             control = New Button()
         End If
@@ -227,10 +228,10 @@ Public Class controlos_editormodelos_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlRadScriptManager1() As Global.Telerik.Web.UI.RadScriptManager
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Nothing
         Dim control As Global.Telerik.Web.UI.RadScriptManager
         If activator IsNot Nothing Then
-            control = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Global.Telerik.Web.UI.RadScriptManager)), Global.Telerik.Web.UI.RadScriptManager)
+            control = CType(activator.GetService(GetType(Global.Telerik.Web.UI.RadScriptManager)), Global.Telerik.Web.UI.RadScriptManager)
         Else
             control = New Global.Telerik.Web.UI.RadScriptManager()
         End If
@@ -242,10 +243,10 @@ Public Class controlos_editormodelos_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlRadEditor1() As Global.Telerik.Web.UI.RadEditor
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Nothing
         Dim control As Global.Telerik.Web.UI.RadEditor
         If activator IsNot Nothing Then
-            control = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Global.Telerik.Web.UI.RadEditor)), Global.Telerik.Web.UI.RadEditor)
+            control = CType(activator.GetService(GetType(Global.Telerik.Web.UI.RadEditor)), Global.Telerik.Web.UI.RadEditor)
         Else
             control = New Global.Telerik.Web.UI.RadEditor()
         End If
@@ -272,10 +273,10 @@ Public Class controlos_editormodelos_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControltxt_errosAlteracaoDados() As TextBox
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Nothing
         Dim control As TextBox
         If activator IsNot Nothing Then
-            control = CType(HttpRuntime.WebObjectActivator.GetService(GetType(TextBox)), TextBox)
+            control = CType(activator.GetService(GetType(TextBox)), TextBox)
         Else
             control = New TextBox()
         End If
@@ -289,10 +290,10 @@ Public Class controlos_editormodelos_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlDisparaVerificacaoNome() As Button
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Nothing
         Dim control As Button
         If activator IsNot Nothing Then
-            control = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Button)), Button)
+            control = CType(activator.GetService(GetType(Button)), Button)
         Else
             control = New Button()
         End If
@@ -309,10 +310,10 @@ Public Class controlos_editormodelos_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlform1() As HtmlForm
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Nothing
         Dim control As HtmlForm
         If activator IsNot Nothing Then
-            control = CType(HttpRuntime.WebObjectActivator.GetService(GetType(HtmlForm)), HtmlForm)
+            control = CType(activator.GetService(GetType(HtmlForm)), HtmlForm)
         Else
             control = New HtmlForm()
         End If

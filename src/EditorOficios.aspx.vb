@@ -49,9 +49,9 @@ Namespace ASP
             End Get
         End Property
 
-        Protected ReadOnly Property ApplicationInstance() As _Global_asax
+        Protected ReadOnly Property ApplicationInstance() As Global.ASP.global_asax
             Get
-                Return CType(Context.ApplicationInstance, _Global_asax)
+                Return CType(Context.ApplicationInstance, Global.ASP.global_asax)
             End Get
         End Property
 
@@ -96,10 +96,11 @@ Namespace ASP
             ' When an object activator is registered, controls come from it; otherwise they are
             ' created directly. The result is stored in the page field before its properties are
             ' set, so the field and the tree hold the same instance.
-            Dim activator As System.IServiceProvider = System.Web.HttpRuntime.WebObjectActivator
+            ' Mono's System.Web has no HttpRuntime.WebObjectActivator, so none is read here.
+            Dim activator As System.IServiceProvider = Nothing
             Dim manager As Telerik.Web.UI.RadScriptManager
             If activator IsNot Nothing Then
-                manager = CType(System.Web.HttpRuntime.WebObjectActivator.GetService(GetType(Telerik.Web.UI.RadScriptManager)), Telerik.Web.UI.RadScriptManager)
+                manager = CType(activator.GetService(GetType(Telerik.Web.UI.RadScriptManager)), Telerik.Web.UI.RadScriptManager)
             Else
                 manager = New Telerik.Web.UI.RadScriptManager()
             End If
@@ -152,10 +153,10 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlRadEditor1() As Telerik.Web.UI.RadEditor
-            Dim activator As System.IServiceProvider = System.Web.HttpRuntime.WebObjectActivator
+            Dim activator As System.IServiceProvider = Nothing
             Dim editor As Telerik.Web.UI.RadEditor
             If activator IsNot Nothing Then
-                editor = CType(System.Web.HttpRuntime.WebObjectActivator.GetService(GetType(Telerik.Web.UI.RadEditor)), Telerik.Web.UI.RadEditor)
+                editor = CType(activator.GetService(GetType(Telerik.Web.UI.RadEditor)), Telerik.Web.UI.RadEditor)
             Else
                 editor = New Telerik.Web.UI.RadEditor()
             End If
@@ -189,10 +190,10 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlbtGuardarMod() As Button
-            Dim activator As System.IServiceProvider = System.Web.HttpRuntime.WebObjectActivator
+            Dim activator As System.IServiceProvider = Nothing
             Dim button As Button
             If activator IsNot Nothing Then
-                button = CType(System.Web.HttpRuntime.WebObjectActivator.GetService(GetType(Button)), Button)
+                button = CType(activator.GetService(GetType(Button)), Button)
             Else
                 button = New Button()
             End If
@@ -206,10 +207,10 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlbtGuardarMod0() As Button
-            Dim activator As System.IServiceProvider = System.Web.HttpRuntime.WebObjectActivator
+            Dim activator As System.IServiceProvider = Nothing
             Dim button As Button
             If activator IsNot Nothing Then
-                button = CType(System.Web.HttpRuntime.WebObjectActivator.GetService(GetType(Button)), Button)
+                button = CType(activator.GetService(GetType(Button)), Button)
             Else
                 button = New Button()
             End If
@@ -223,10 +224,10 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlbtGuardarMod1() As Button
-            Dim activator As System.IServiceProvider = System.Web.HttpRuntime.WebObjectActivator
+            Dim activator As System.IServiceProvider = Nothing
             Dim button As Button
             If activator IsNot Nothing Then
-                button = CType(System.Web.HttpRuntime.WebObjectActivator.GetService(GetType(Button)), Button)
+                button = CType(activator.GetService(GetType(Button)), Button)
             Else
                 button = New Button()
             End If
@@ -240,10 +241,10 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlPanel1() As Panel
-            Dim activator As System.IServiceProvider = System.Web.HttpRuntime.WebObjectActivator
+            Dim activator As System.IServiceProvider = Nothing
             Dim panel As Panel
             If activator IsNot Nothing Then
-                panel = CType(System.Web.HttpRuntime.WebObjectActivator.GetService(GetType(Panel)), Panel)
+                panel = CType(activator.GetService(GetType(Panel)), Panel)
             Else
                 panel = New Panel()
             End If
@@ -273,10 +274,10 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlform1() As System.Web.UI.HtmlControls.HtmlForm
-            Dim activator As System.IServiceProvider = System.Web.HttpRuntime.WebObjectActivator
+            Dim activator As System.IServiceProvider = Nothing
             Dim form As System.Web.UI.HtmlControls.HtmlForm
             If activator IsNot Nothing Then
-                form = CType(System.Web.HttpRuntime.WebObjectActivator.GetService(GetType(System.Web.UI.HtmlControls.HtmlForm)), System.Web.UI.HtmlControls.HtmlForm)
+                form = CType(activator.GetService(GetType(System.Web.UI.HtmlControls.HtmlForm)), System.Web.UI.HtmlControls.HtmlForm)
             Else
                 form = New System.Web.UI.HtmlControls.HtmlForm()
             End If
