@@ -20,6 +20,7 @@ events {}
 http {
     include /etc/nginx/mime.types;
     access_log off;
+    charset utf-8;
     client_body_buffer_size 1m;
     client_body_temp_path $temp/corpo;
     fastcgi_temp_path $temp/fastcgi;
