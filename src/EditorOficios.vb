@@ -33,6 +33,19 @@ Namespace Correio
             Public Property ID As String
         End Class
 
+        ''' <summary>"Fechar" não volta ao servidor: entrega o texto ao anfitrião, que fecha o editor.</summary>
+        Private Sub Page_Load(sender As Object, e As EventArgs) Handles Me.Load
+            btGuardarMod1.OnClientClick = "TextoTemp(); return false;"
+        End Sub
+
+        Private Sub btGuardarMod_Click(sender As Object, e As EventArgs) Handles btGuardarMod.Click
+            Arquivo.GuardarDocumento("Ofício", RadEditor1.Content)
+        End Sub
+
+        Private Sub btGuardarMod0_Click(sender As Object, e As EventArgs) Handles btGuardarMod0.Click
+            Arquivo.GuardarDocumento("Fax", RadEditor1.Content)
+        End Sub
+
     End Class
 
 End Namespace
