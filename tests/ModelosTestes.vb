@@ -44,7 +44,7 @@ Namespace Correio.Testes
         End Sub
 
         <Fact>
-        Public Sub VerificacaoDoNomeAoSairDoCampo()
+        Public Sub VerificacaoDoNomeEGravarComNomeDeOutroModelo()
             Dim nome = NomeNovo(), outro = NomeNovo()
             Criar(outro, "<p>outro</p>")
             Dim pagina = Criar(nome, "<p>este</p>")
@@ -54,13 +54,6 @@ Namespace Correio.Testes
             Assert.Equal("Indique o nome do modelo.", pagina.Campo("txt_errosAlteracaoDados"))
             pagina.Clicar("DisparaVerificacaoNome", "<p>este</p>", "txt_nomeTemplate", outro)
             Assert.Equal("Já existe um modelo com o nome """ & outro & """.", pagina.Campo("txt_errosAlteracaoDados"))
-        End Sub
-
-        <Fact>
-        Public Sub GravarComONomeDeOutroModeloNaoGrava()
-            Dim nome = NomeNovo(), outro = NomeNovo()
-            Criar(outro, "<p>outro</p>")
-            Dim pagina = Criar(nome, "<p>este</p>")
             pagina.Clicar("btGuardar", "<p>mudado</p>", "txt_nomeTemplate", outro)
             Assert.Equal("Já existe um modelo com o nome """ & outro & """.", pagina.Campo("txt_errosAlteracaoDados"))
             AssertModelo(Abrir(outro), outro, "Assunto de " & outro, "<p>outro</p>")

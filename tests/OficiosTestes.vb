@@ -1,3 +1,6 @@
+' The Ofício test reads the store's file, which the other tests' postbacks rewrite: run one test at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Namespace Correio.Testes
 
     ''' <summary>O editor de ofícios: os eventos para o anfitrião, Guardar como Ofício e Fechar.</summary>
