@@ -1,7 +1,5 @@
 ' Stand-in for Telerik's RadEditor and its settings types (see Telerik.Web.UI.vbproj).
 
-Imports System.Xml.Linq
-
 Namespace Telerik.Web.UI
 
     ''' <summary>
