@@ -21,7 +21,6 @@
             campo.value = encodeURIComponent(doc.body.innerHTML);
         }
 
-        this.get_id = function () { return div.id; };
         this.get_document = function () { return doc; };
         this.get_html = function () { return doc.body.innerHTML; };
         this.set_html = function (html) {
