@@ -165,7 +165,7 @@ Namespace ASP
             ' override any skin.
             editor.ApplyStyleSheetSkin(Me)
             editor.ID = "RadEditor1"
-            editor.EditModes = CType(1, Telerik.Web.UI.EditModes)
+            editor.EditModes = Telerik.Web.UI.EditModes.Design
             editor.Height = New Unit(500.0R, UnitType.Pixel)
             editor.Width = New Unit(750.0R, UnitType.Pixel)
             CType(editor, IAttributeAccessor).SetAttribute("AutoPostBack", "True")
